@@ -3,7 +3,6 @@ Imports System.Threading
 
 Namespace NET4_CS
 Friend Delegate Sub Action(Of In T)(ByVal obj As T)
-Friend Delegate Function Create(Of Out T)() As T
 Friend Class TPLDemo
     Private Shared cts As CancellationTokenSource
 
@@ -28,7 +27,7 @@ Friend Class TPLDemo
     End Sub
 
     Public Shared Sub RunFactory()
-        Dim task = Task(Of Integer).Factory.StartNew(AddressOf Worker4)
+        Dim task = Tasks.Task(Of Integer).Factory.StartNew(AddressOf Worker4)
         ' Spins and prints dots until the worker ends; task.Result would block anyway.
         While Not task.IsCompleted
             Write(".")
@@ -48,7 +47,7 @@ Friend Class TPLDemo
         Dim i As Integer
         ' Worker5 takes its token from the shared cts field, so RunFactoryCancel calls must not
         ' overlap.
-        Dim task = Task(Of Integer).Factory.StartNew(Function() Worker5(cts.Token))
+        Dim task = Tasks.Task(Of Integer).Factory.StartNew(Function() Worker5(cts.Token))
         i = 0
         While Not task.IsCompleted
             i += 1 : Write(".")

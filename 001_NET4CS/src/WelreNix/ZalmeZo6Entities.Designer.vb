@@ -10,6 +10,7 @@ Imports System.Xml.Serialization
 Imports System.Runtime.CompilerServices
 
 <Assembly: EdmSchemaAttribute()> 
+<Assembly: EdmRelationshipAttribute("WelreNix", "FK_FLPS_Flug_Passagier_FL_Flug", "Flug", System.Data.Metadata.Edm.RelationshipMultiplicity.One, GetType(WelreNix.Flug), "Flug_Passagier", System.Data.Metadata.Edm.RelationshipMultiplicity.Many, GetType(WelreNix.Flug_Passagier), True)>
 
 Namespace WelreNix
     
