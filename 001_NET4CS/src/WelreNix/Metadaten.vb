@@ -71,7 +71,7 @@ Public Class Metadaten
         End Get
         Set(value As Byte())
             Me.ReportPropertyChanging("Timestamp")
-            Me._Timestamp = StructuralObject.SetValidValue(value, True)
+            Me._Timestamp = StructuralObject.SetValidValue(value, False)
             Me.ReportPropertyChanged("Timestamp")
         End Set
     End Property
