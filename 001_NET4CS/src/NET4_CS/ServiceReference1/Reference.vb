@@ -75,7 +75,6 @@ Namespace NET4_CS.ServiceReference1
         Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
         
         Protected Sub RaisePropertyChanged(ByVal propertyName As String)
-            Dim handler As System.ComponentModel.PropertyChangedEventHandler = Me.PropertyChangedEvent
             ' RaiseEvent does nothing when no handler is subscribed.
             RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
         End Sub
