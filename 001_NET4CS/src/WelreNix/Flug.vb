@@ -29,8 +29,7 @@ Public Class Flug
     Public Shared Function CreateFlug(flugNr As Integer, abflugort As String, zielort As String, datum As Date, nichtRaucherFlug As Boolean, plaetze As Short) As Flug
         ' Sets only the non-nullable properties. FreiePlaetze, Pilot_PersonID, Ankunft, Memo and
         ' Test stay Nothing until assigned.
-        Dim flug1 As New Flug() With {.FlugNr = flugNr, .Abflugort = abflugort, .Zielort = zielort, .Datum = datum, .NichtRaucherFlug = nichtRaucherFlug, .Plaetze = plaetze}
-        Return flug1
+        Return New Flug() With {.FlugNr = flugNr, .Abflugort = abflugort, .Zielort = zielort, .Datum = datum, .NichtRaucherFlug = nichtRaucherFlug, .Plaetze = plaetze}
     End Function
 
 #End Region

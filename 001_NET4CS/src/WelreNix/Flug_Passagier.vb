@@ -24,8 +24,7 @@ Public Class Flug_Passagier
     Public Shared Function CreateFlug_Passagier(flug_FlugNr As Integer, passagier_PersonID As Integer) As Flug_Passagier
         ' Sets only the two key parts. The Flug navigation property stays Nothing until it is set
         ' or loaded.
-        Dim flug_Passagier1 As New Flug_Passagier() With {.Flug_FlugNr = flug_FlugNr, .Passagier_PersonID = passagier_PersonID}
-        Return flug_Passagier1
+        Return New Flug_Passagier() With {.Flug_FlugNr = flug_FlugNr, .Passagier_PersonID = passagier_PersonID}
     End Function
 
 #End Region

@@ -22,8 +22,7 @@ Public Class Metadaten
     '''<param name="timestamp">Anfänglicher Wert von "Timestamp".</param>
     Public Shared Function CreateMetadaten(name As String, timestamp() As Byte) As Metadaten
         ' Sets both properties declared IsNullable:=False. Value stays Nothing.
-        Dim metadaten1 As New Metadaten() With {.Name = name, .Timestamp = timestamp}
-        Return metadaten1
+        Return New Metadaten() With {.Name = name, .Timestamp = timestamp}
     End Function
 
 #End Region
